@@ -8,8 +8,9 @@ Imports System.Web
 Imports System.Web.Services
 Imports System.Web.Script.Services
 Imports System.Reflection
-Partial Class Radiology_RadiologyPendingList
+Partial Public Class Radiology_RadiologyPendingList
     Inherits System.Web.UI.Page
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Protected WithEvents scripmanager1 As Global.System.Web.UI.ScriptManager
     Protected WithEvents divLoadMessage As Global.System.Web.UI.UpdateProgress
