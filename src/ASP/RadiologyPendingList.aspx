@@ -8,6 +8,7 @@
     <link href="../css/EMRStyle.css" rel="stylesheet" type="text/css" />
     <link href="../CSS/EMRPatientRecord.css" rel="stylesheet" type="text/css" />
     <link href="../css/NSStyle.css" rel="stylesheet" type="text/css" />
+    <script src="../jqueryui/js/jquery.js" type="text/javascript"></script>
     <link href="../jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css" rel="stylesheet">
     <script type="text/javascript" src="../jqueryui/js/jquery.dataTables.js"></script>
     <script type="text/javascript" src="../jqueryui/js/date.js"></script>
@@ -15,6 +16,17 @@
     <link href="../CSS/bluestyle.css" type="text/css" rel="Stylesheet" />
     <link href="../CSS/StyleForms.css" type="text/css" rel="stylesheet" />
     <script src="../jqueryui/js/jquery-ui.js" type="text/javascript"></script>
+    <script type="text/javascript">
+        function ShowError(title, message) {
+            $('<div></div>').text(message).dialog({ title: title, modal: true });
+        }
+        function NewCalFromDate(id, format) {
+            $('#' + id).datepicker({ dateFormat: 'dd/mm/yy' }).datepicker('show');
+        }
+        function NewCalToDate(id, format) {
+            NewCalFromDate(id, format);
+        }
+    </script>
 </head>
 <body onload="">
     <form id="form1" runat="server">

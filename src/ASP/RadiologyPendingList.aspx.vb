@@ -142,9 +142,9 @@ Namespace ASP
             parser.AddParsedSubObject(__BuildControl__control6())
             parser.AddParsedSubObject(__BuildControl__control7())
             ' Resource-based literals are read from one string resource by offset and length. The
-            ' slices run end to end: 0+6=6, 6+82=88, 88+185=273, 273+132=405, 405+675=1080,
-            ' 1080+257=1337, 1337+10=1347. Changing one length shifts every later slice.
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 6, True))
+            ' slices run end to end: 0+83=83, 83+513=596, 596+185=781, 781+132=913, 913+675=1588,
+            ' 1588+257=1845, 1845+10=1855. Changing one length shifts every later slice.
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 83, True))
             parser.AddParsedSubObject(__BuildControl__control8())
             ' These script tags are plain literal text, not server controls. Their "../" paths
             ' stay relative to the Radiology folder and are not rewritten.
@@ -152,7 +152,7 @@ Namespace ASP
             parser.AddParsedSubObject(__BuildControl__control9())
             parser.AddParsedSubObject(__BuildControl__control10())
             parser.AddParsedSubObject(__BuildControl__control11())
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(6, 82, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(83, 513, True))
             Return head
         End Function
 
@@ -230,7 +230,7 @@ Namespace ASP
             Dim parser As IParserAccessor = __ctrl
             ' The header slice opens the wrapper div and the table. The footer template closes
             ' that table, so the two must change together.
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(88, 185, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(596, 185, True))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -837,7 +837,7 @@ Namespace ASP
             ' This slice holds the markup between hdnRemarks and hdnKeySlno, including the opening
             ' of the divAddScheduleDoctorCheck div. That div is closed by the literal after
             ' hidInsIndication.
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(273, 132, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(781, 132, True))
             parser.AddParsedSubObject(__BuildControl__control43())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                            "))
             parser.AddParsedSubObject(__BuildControl__control44())
@@ -872,15 +872,15 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control13(__ctrl As Control)
             Dim parser As IParserAccessor = __ctrl
-            ' The search controls sit between resource slices 405–1080 and 1080–1337. Their
+            ' The search controls sit between resource slices 913–1588 and 1588–1845. Their
             ' order must follow the markup for the literals to wrap them correctly.
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(405, 675, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(913, 675, True))
             parser.AddParsedSubObject(__BuildControltxtFromDate())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            </td>" & vbCrLf & "                            <td>" & vbCrLf & "                                " & vbCrLf & "                                To Date" & vbCrLf & "                            </td>" & vbCrLf & "                            <td>" & vbCrLf & "                                "))
             parser.AddParsedSubObject(__BuildControltxtToDate())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            </td>" & vbCrLf & "                            <td>" & vbCrLf & "                                "))
             parser.AddParsedSubObject(__BuildControlbtnSearch())
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1080, 257, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1588, 257, True))
             parser.AddParsedSubObject(__BuildControlrptPendingList())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    </div>" & vbCrLf & "                </div>" & vbCrLf & "            </div>" & vbCrLf & "        "))
         End Sub
@@ -911,7 +911,7 @@ Namespace ASP
             parser.AddParsedSubObject(__BuildControlscripmanager1())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
             parser.AddParsedSubObject(__BuildControldivLoadMessage())
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1337, 10, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1845, 10, True))
             parser.AddParsedSubObject(__BuildControlUpdParameter())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
             Return ctrl
