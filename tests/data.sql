@@ -5,7 +5,7 @@ INSERT INTO salutation (sa_code, sac_alias) VALUES ('MR', 'Mr.'), ('MRS', 'Mrs.'
 INSERT INTO patient (pt_no, sa_code, ptc_ptname, ptc_patientimagename, ptd_dob, gender, ptc_mobile, ptc_email, ptc_loadd1, ptc_loadd2) VALUES
     ('P1001', 'MR',  'John Mathew',  '1001.jpg', '1980-03-15', 'M', '9876543210',    'john.mathew@example.com', '12 Main Street', 'Block B'),
     ('P1002', 'MRS', 'Anna Joseph',  NULL,       '1992-11-02', 'F', '0097150123456', 'anna@example.com',        '4 Lake Road',    NULL),
-    ('P1003', 'MS',  'Leela Thomas', NULL,       '2001-07-30', 'F', NULL,            NULL,                      'Flat 9, Hill View Apartments', NULL);
+    ('P1003', 'MS',  'Leela Thomas', NULL,       '2001-12-31', 'F', NULL,            NULL,                      'Flat 9, Hill View Apartments', NULL);
 
 INSERT INTO doctor (do_code, doc_name) VALUES ('D01', 'Dr. Priya Nair'), ('D02', 'Dr. Ravi Menon');
 
