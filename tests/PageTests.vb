@@ -68,7 +68,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub NoSessionSendsToTheSignIn()
-        Dim response As Net.Http.HttpResponseMessage = New Browser(followRedirects:=False).Open(Browser.PagePath)
+        Dim response = New Browser(followRedirects:=False).Open(Browser.PagePath)
         Assert.Equal(HttpStatusCode.Found, response.StatusCode)
         Assert.Equal("/Login.aspx", response.Headers.Location.OriginalString)
     End Sub
