@@ -48,7 +48,7 @@ Partial Public Class Radiology_RadiologyPendingList
             Dim _dt As New DataTable
             _dt = (New RadiologyBLL).GetPendingProcedures(CType(Session("OutletCode"), String))
 
-            If Not IsNothing(_dt) And _dt.Rows.Count > 0 Then
+            If Not IsNothing(_dt) AndAlso _dt.Rows.Count > 0 Then
 
 
                 ' The column exists only when rows came back. Every row gets the same hospital
@@ -147,7 +147,7 @@ Partial Public Class Radiology_RadiologyPendingList
 
                 _Result = (New RadiologyBLL).GetPendingProceduresSrch(_fromdate, _todate, CType(Session("OutletCode"), String))
 
-                If Not IsNothing(_Result) And _Result.Rows.Count > 0 Then
+                If Not IsNothing(_Result) AndAlso _Result.Rows.Count > 0 Then
 
                     _Result.Columns.Add("PtImgPAth")
                     For Each dr As DataRow In _Result.Rows
