@@ -895,7 +895,7 @@ Namespace ASP
             ctrl.ID = "UpdParameter"
             ' Mono's UpdatePanel does not implement IAttributeAccessor: the style goes through it
             ' only where the control has it.
-            If TypeOf CObj(ctrl) Is IAttributeAccessor Then CType(CObj(ctrl), IAttributeAccessor).SetAttribute("style", "margin-top: 0px !important;")
+            If TypeOf ctrl Is IAttributeAccessor Then CType(ctrl, IAttributeAccessor).SetAttribute("style", "margin-top: 0px !important;")
             Return ctrl
         End Function
 
